@@ -198,7 +198,7 @@ Partial Class frmMain
         'scrlSpeed
         '
         Me.scrlSpeed.Location = New System.Drawing.Point(8, 126)
-        Me.scrlSpeed.Maximum = 600
+        Me.scrlSpeed.Maximum = 999
         Me.scrlSpeed.Minimum = 1
         Me.scrlSpeed.Name = "scrlSpeed"
         Me.scrlSpeed.Size = New System.Drawing.Size(242, 17)

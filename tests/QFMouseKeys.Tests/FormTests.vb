@@ -192,6 +192,16 @@ Public Class FormTests
     End Sub
 
     <Fact>
+    Public Sub ASpeedAbove600ReachesMovespeedAndTheSlider()
+        Using form As frmMain = OpenForm()
+            form.boxLockSettings.Checked = False
+            form.numSpeed.Value = 999
+            Assert.Equal(999, form.movespeed)
+            Assert.Equal(999, form.scrlSpeed.Value)
+        End Using
+    End Sub
+
+    <Fact>
     Public Sub AMoveKeyMovesTheCursorBySpeedOncePerPress()
         Using form As frmMain = OpenForm()
             Xdotool("mousemove 400 400")
