@@ -1,5 +1,3 @@
-Imports QFMouseKeys
-
 <Assembly: CollectionBehavior(DisableTestParallelization:=True)>
 
 ''' <summary>
