@@ -110,6 +110,9 @@ Public Class FormTests
             Raise(form.scrlSpeed, "OnScroll", New ScrollEventArgs(ScrollEventType.ThumbPosition, 250))
             Assert.Equal(250D, form.numSpeed.Value)
             Assert.Equal(250, form.movespeed)
+            form.numSpeed.Value = 999
+            Assert.Equal(999, form.movespeed)
+            Assert.Equal(999, form.scrlSpeed.Value)
         End Using
     End Sub
 
@@ -186,16 +189,6 @@ Public Class FormTests
             Assert.True(form.RadioButton6.Checked)
             Assert.Equal("G", form.txtMoveDown.Text)
             Assert.Equal(30, form.movespeed)
-        End Using
-    End Sub
-
-    <Fact>
-    Public Sub ASpeedAbove600ReachesMovespeedAndTheSlider()
-        Using form As frmMain = OpenForm()
-            form.boxLockSettings.Checked = False
-            form.numSpeed.Value = 999
-            Assert.Equal(999, form.movespeed)
-            Assert.Equal(999, form.scrlSpeed.Value)
         End Using
     End Sub
 
